@@ -15,4 +15,15 @@ Public Class TraceConfiguration
         End Get
     End Property
 
+    ''' <summary>
+    ''' ViewingWindow keeps reading the controls of this instance, so closing the window only hides
+    ''' it and the next Show brings the same controls back.
+    ''' </summary>
+    Private Sub TraceConfiguration_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Hide()
+        End If
+    End Sub
+
 End Class
