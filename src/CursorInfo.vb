@@ -16,7 +16,7 @@ Public Class CursorInfo
         Dim Period As Double
 
         ' Set the Timecursors to update;
-        TimeCursorSave.UpdateValues(oCapturedata, CursorSampleOffsetDifference, intSampleStartIndex, intSampleStartIndex)
+        TimeCursorSave.UpdateValues(oCapturedata, CursorSampleOffsetDifference, intSampleStartIndex, intSampleEndIndex)
 
         With oCapturedata
 

@@ -74,7 +74,7 @@ Public Class TimeCursorSave
                 ' 250 copied points give a range of 25.
                 mEditCapturedData.ProfileInfo.timeRange = mEditCapturedData.ProfileInfo.sampleCount * SampleTimeDifference
 
-                '//reset trigger index
+                '//reset trigger index; it stays -1 unless the copy holds the original trigger
                 mEditCapturedData.ProfileInfo.triggerIndex = -1
 
             End If
@@ -91,7 +91,7 @@ Public Class TimeCursorSave
                     '//check if the index was the original trigger index
                     '//if so then we have to reset the trigger index to the 
                     '//revised index within the trace
-                    If oDataPoint.Seq = mEditCapturedData.ProfileInfo.triggerIndex Then
+                    If oDataPoint.Seq = moCapturedata.ProfileInfo.triggerIndex Then
                         mEditCapturedData.ProfileInfo.triggerIndex = intCount
                     End If
 

@@ -456,8 +456,10 @@ Public Class ViewingWindow
           ' V.
           txtOffset.Text = (-((200 - Offset.Value) / yMultiplier)).ToString
 
-          ' The end sample index is clamped to the last sample; the start index is not.
-          RaiseEvent UpdateTimeCursorValues(moCapturedData, ((TraceCursorEnd.Value - TraceCursorStart.Value) * ((xMultiplier / 1000) * SampleRate)), CInt((StartPoint.Value + TraceCursorStart.Value) / (xMultiplier * SampleRate)), Math.Min(CInt((StartPoint.Value + TraceCursorEnd.Value) / (xMultiplier * SampleRate)), moCapturedData.ProfileInfo.sampleCount - 1))
+          ' The cursor difference is in samples, and each cursor's sample is StartPoint plus its pixel
+          ' column over the pixels per sample. The end sample index is clamped to the last sample; the
+          ' start index is not.
+          RaiseEvent UpdateTimeCursorValues(moCapturedData, ((TraceCursorEnd.Value - TraceCursorStart.Value) / (xMultiplier * SampleRate)), CInt(StartPoint.Value + TraceCursorStart.Value / (xMultiplier * SampleRate)), Math.Min(CInt(StartPoint.Value + TraceCursorEnd.Value / (xMultiplier * SampleRate)), moCapturedData.ProfileInfo.sampleCount - 1))
           ' The value passed as VoltsPerTick is yMultiplier, the pixels-per-volt factor. The two
           ' cursor arguments are pixel heights from the bottom of the screen.
           RaiseEvent UpdateVoltageCursorValues(moCapturedData.ProfileInfo.triggerLevel.Value, yMultiplier, VoffsetMin.Value, VoffsetMax.Value)
