@@ -1018,6 +1018,11 @@ Public Class ViewingWindow
   ''' decoders and the generator.
   ''' </summary>
   Private Sub cmdFakeData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFakeData.Click
+    ' The simulated traces go into the loaded capture, which must be valid for the LA view to draw.
+    If Not moCapturedData.ValidData Then
+      MsgBox("You have not loaded a file into the system yet")
+      Exit Sub
+    End If
     oSerialDecode = New SerialDecode(4000000, Me.Font)
     oI2CDecode = New I2CDecode(4000000, Me.Font)
     Dim serialSettings As SerialDecode.SerialAnalyzerSettings = oSerialDecode.SerialSettings
@@ -1087,8 +1092,7 @@ Public Class ViewingWindow
 
     DisplayProfileData()
     DrawLAGrid()
-    ' Only the LA view is redrawn. DrawLATrace draws only when ValidData is already True, and this
-    ' handler does not change that flag.
+    ' Only the LA view is redrawn; the check at the top keeps ValidData True for DrawLATrace.
     DrawLATrace()
   End Sub
 End Class
