@@ -443,7 +443,7 @@ Partial Class CursorInfo
         'CursorInfo
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
         Me.Controls.Add(Me.Panel4)
         Me.Controls.Add(Me.cmdSaveCursors)
         Me.Controls.Add(Me.Panel1)

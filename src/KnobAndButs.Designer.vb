@@ -76,7 +76,7 @@ Partial Class KnobAndButs
         'KnobAndButs
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(239, Byte), Integer), CType(CType(214, Byte), Integer), CType(CType(198, Byte), Integer))
         Me.Controls.Add(Me.Knob)
         Me.Controls.Add(Me.cmdDown)

@@ -470,7 +470,7 @@ Partial Class ProfileInfo
         'ProfileInfo
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
         Me.Controls.Add(Me.Panel1)
         Me.Name = "ProfileInfo"
         Me.Size = New System.Drawing.Size(784, 134)
