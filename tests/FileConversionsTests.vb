@@ -3,7 +3,7 @@ Imports System.Xml
 
 Public Class FileConversionsTests
 
-    Private Shared ReadOnly Values As Double() = {0.5, -1.25, 2.125, 0}
+    Private Shared ReadOnly Values As Double() = {0.5, -1.25, 2.125, 0.00001}
 
     Private Shared Function Load(ByVal strFilename As String) As SampleLoader.CapturedData
         Using oLoader As New SampleLoader
@@ -71,7 +71,7 @@ Public Class FileConversionsTests
         Assert.Contains("plot(Time, Value);", File.ReadAllText(matlab))
         Dim gnuplot As String = Export(6, ".plt")
         Dim rows As List(Of String()) = DataRows(gnuplot, "plot '-' using 2:3 with lines title ""Value""", " "c)
-        Assert.Equal(New String() {"3", "0.003", "0"}, rows(3))
+        Assert.Equal(New String() {"3", "0.003", "1E-05"}, rows(3))
         Assert.Equal("e", rows(4)(0))
     End Sub
 
