@@ -35,6 +35,22 @@ Public Class ViewingWindowTests
         Return target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target)
     End Function
 
+    ''' <summary>
+    ''' Runs the action while a timer closes each modal dialog or message it opens.
+    ''' </summary>
+    Private Shared Sub ClosingModals(ByVal action As Action)
+        Using closer As New Timer
+            closer.Interval = 300
+            AddHandler closer.Tick, Sub()
+                                        For Each modal As Form In New List(Of Form)(System.Windows.Forms.Application.OpenForms.Cast(Of Form)())
+                                            If modal.Modal Then modal.Close()
+                                        Next
+                                    End Sub
+            closer.Start()
+            action()
+        End Using
+    End Sub
+
     Private Sub OpenCapture(ByVal strFilename As String)
         Window.ofdData.FileName = strFilename
         Run(Window, "ofdData_FileOk", Window.ofdData, New CancelEventArgs)
@@ -100,6 +116,37 @@ Public Class ViewingWindowTests
         Assert.Equal(801, points.Count)
         Assert.Equal(1800, points(0).Seq)
         Assert.Equal(2600, points(800).Seq)
+    End Sub
+
+    <Fact>
+    Public Sub SavedCursorCopyWithAdjustedHeaderReopensAsTheCopy()
+        Dim original As String = Captures.WriteSine(4000, 0.02, 1000)
+        OpenCapture(original)
+        Window.StartPoint.Value = 1000
+        Window.TraceCursorStart.Value = 100
+        Window.TraceCursorEnd.Value = 200
+        Run(Window, "DrawTrace")
+        Dim oSave As TimeCursorSave = MyProject.Forms.TimeCursorSave
+        Run(oSave, "Button1_Click", oSave.cmdCopyDataSample, EventArgs.Empty)
+        oSave.chkAdjustHeader.Checked = True
+        Dim strFilename As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".XML")
+        ' The file dialog and the "File Saved" message are closed as a user would close them.
+        ClosingModals(Sub()
+                          Run(oSave, "Button2_Click", oSave.cmdSaveDataSample, EventArgs.Empty)
+                          oSave.CursorCopySave.FileName = strFilename
+                          Run(oSave, "CursorCopySave_FileOk", oSave.CursorCopySave, New CancelEventArgs)
+                      End Sub)
+
+        Dim copy As SampleLoader.CapturedData
+        Using oLoader As New SampleLoader
+            copy = oLoader.LoadXMLFile(strFilename)
+        End Using
+        ' Samples 1800 to 2600, with the trigger at 2000.
+        Assert.Equal(801, copy.ProfileInfo.sampleCount)
+        Assert.Equal(801 * 0.000005, copy.ProfileInfo.timeRange, 12)
+        Assert.Equal(200, copy.ProfileInfo.triggerIndex)
+        Assert.Equal(Captures.Sine(4000, 0.02, 1000)(1800), copy.Traces(0).Value(0).Val)
+        Assert.Equal(800, copy.Traces(0).Value(800).Seq)
     End Sub
 
     <Fact>
@@ -180,6 +227,14 @@ Public Class ViewingWindowTests
         Assert.Equal(8, restarted.yScaleKnob.value)
         Assert.Contains(strCapture, restarted.Text)
         restarted.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FakeItWithNoCaptureOnlyAnswers()
+        ClosingModals(Sub() Run(Window, "cmdFakeData_Click", Window.cmdFakeData, EventArgs.Empty))
+        Dim data As SampleLoader.CapturedData = Field(Window, "moCapturedData")
+        Assert.False(data.ValidData)
+        Assert.Null(data.Traces)
     End Sub
 
     <Fact>
