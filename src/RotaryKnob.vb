@@ -66,9 +66,13 @@ Public Class RotaryKnob
         Set(ByVal intValue As Integer)
             If mHasLimits Then intValue = Math.Max(MinValue, Math.Min(MaxValue, intValue))
             mValue = intValue
-            cur_ang = CInt(mMinAng + (intValue - MinValue) * (mMaxAng - mMinAng) / (MaxValue - MinValue))
+            cur_ang = CInt(AngleOf(intValue))
         End Set
     End Property
+
+    Private Function AngleOf(ByVal intValue As Integer) As Double
+        Return mMinAng + (intValue - MinValue) * (mMaxAng - mMinAng) / (MaxValue - MinValue)
+    End Function
 
     ''' <summary>
     ''' Turns the knob to the value nearest the mouse direction and reports a change. An angle in
@@ -106,7 +110,7 @@ Public Class RotaryKnob
         e.Graphics.FillEllipse(Brushes.Gainsboro, cx - radius * 0.8F, cy - radius * 0.8F, radius * 1.6F, radius * 1.6F)
         ' One tick a value around the rim, then the pointer.
         For tick As Integer = MinValue To MaxValue
-            radians = (mMinAng + (tick - MinValue) * (mMaxAng - mMinAng) / (MaxValue - MinValue)) * Math.PI / 180
+            radians = AngleOf(tick) * Math.PI / 180
             e.Graphics.DrawLine(Pens.White, CSng(cx - Math.Sin(radians) * radius * 0.85), CSng(cy + Math.Cos(radians) * radius * 0.85), CSng(cx - Math.Sin(radians) * radius), CSng(cy + Math.Cos(radians) * radius))
         Next
         radians = mCurAng * Math.PI / 180
