@@ -494,8 +494,8 @@ Public Class ViewingWindow
             ' sampleCount / timeRange is samples per second; 4000 samples over 0.02 s gives
             ' 200000. Each drawn trace renders into the same two picture boxes in its
             ' AnalysisColour.
-            RenderEngine.RenderFrequencyDomain(FFTDisplayDecibel, moCapturedData.ProfileInfo.sampleCount / moCapturedData.ProfileInfo.timeRange, FFT.Transform(din).Decibel, color)
-            RenderEngine.RenderFrequencyDomain(FFTDisplayMagnitude, moCapturedData.ProfileInfo.sampleCount / moCapturedData.ProfileInfo.timeRange, FFT.Transform(din).Magnitude, color)
+            RenderEngine.RenderFrequencyDomain(FFTDisplayDecibel, moCapturedData.ProfileInfo.sampleCount / moCapturedData.ProfileInfo.timeRange, result.Decibel, color)
+            RenderEngine.RenderFrequencyDomain(FFTDisplayMagnitude, moCapturedData.ProfileInfo.sampleCount / moCapturedData.ProfileInfo.timeRange, result.Magnitude, color)
           End If
           sequence += 1
         Next
