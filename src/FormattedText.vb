@@ -55,8 +55,8 @@ Public Class I2CDecode
     End Enum
 
     ''' <summary>
-    ''' Cleared on the first Chug call and never set back, so lastScl and lastSda carry over from
-    ''' one DecodeI2c run into the next.
+    ''' Cleared on the first Chug call and set again by each DecodeI2c run, so every run takes its
+    ''' first levels from its own data.
     ''' </summary>
     Private firstChug As Boolean = True
     Private frameList As List(Of I2cFrame)
@@ -132,9 +132,10 @@ Public Class I2CDecode
     ' Sub para Absorver strems de dados externos (parametros) 
     Public Sub StartAnalysis(ByVal Data As List(Of Byte), ByVal sdaBit As Integer, sclBit As Integer)
         ' The And 7 keeps the bit index inside one sample byte. For example, sdaBit 9 gives bit 1
-        ' and mask 0x02.
+        ' and mask 0x02. The bits go into the settings, which DecodeI2c reads.
         sdaMask = CType(&H1 << (sdaBit And 7), Byte)
         sclMask = CType(&H1 << (sclBit And 7), Byte)
+        settings = New I2cAnalyzerSettings With {.sda = sdaBit And 7, .scl = sclBit And 7}
         DataStream = Data
         DecodeI2c()
     End Sub
@@ -142,6 +143,7 @@ Public Class I2CDecode
     Public Sub StartAnalysis(ByVal sdaBit As Integer, sclBit As Integer)
         sdaMask = CType(&H1 << (sdaBit And 7), Byte)
         sclMask = CType(&H1 << (sclBit And 7), Byte)
+        settings = New I2cAnalyzerSettings With {.sda = sdaBit And 7, .scl = sclBit And 7}
         DecodeI2c()
     End Sub
 
@@ -368,6 +370,7 @@ Public Class I2CDecode
 
 
         frameList = New List(Of I2cFrame)()
+        firstChug = True
 
         Dim dataMask As Integer = &H1 << (settings.sda)
         Dim clockMask As Integer = &H1 << (settings.scl)

@@ -482,10 +482,10 @@ Public Class SerialDecode
 
 
                     ' The frame closes (stopBits - 1) bit periods past that midpoint; with
-                    ' stopBits = 1 this holds on the same sample, so the stop level is not
-                    ' examined. With 2 stop bits, a non-idle sample during the extra period sets
-                    ' framing_error.
+                    ' stopBits = 1 this holds on the same sample. A non-idle sample there, or with
+                    ' 2 stop bits during the extra period, sets framing_error.
                     If this_bit_period_part >= (part_bit_period + desired_bit_period * (settings.stopBits - 1)) Then
+                        If IsSerialInIdleState(serial) = False Then framing_error = True
                         this_frame_ending_sample = i
                         ' ToArray copies the list, so clearing data_valid_samples below leaves the
                         ' frame's array intact.
@@ -542,9 +542,10 @@ Public Class SerialDecode
             End If
         Next
 
-        ' With an empty list, or no idle sample at all, i ends at Count and this read throws
-        ' ArgumentOutOfRangeException.
-        is_currently_in_idle_state = IsSerialInIdleState(DataStream(i))
+        ' With no idle sample at all, i ends at Count and no run is measured. An empty list has
+        ' no length to measure, so the bit rate stays as it is.
+        If num_samples = 0 Then Return settings.bitRate
+        If i < num_samples Then is_currently_in_idle_state = IsSerialInIdleState(DataStream(i))
         num_samples_in_current_state = 0
 
         For i = i To num_samples - 1 Step 1
@@ -677,7 +678,7 @@ Public Class SerialDecode
         ReDim serialData(10) ' to account for 7E2
         Dim utf As System.Text.UTF8Encoding = New System.Text.UTF8Encoding
         ' UTF-8 encoding sends a non-ASCII character as several frames. An empty string leaves no
-        ' byte, and reading serialData(0) at the first data bit throws.
+        ' byte, so no frame starts and the line stays idle.
         serialData = utf.GetBytes(strData)
         serialDataIndex = 0
     End Sub
@@ -725,7 +726,7 @@ Public Class SerialDecode
 
             Case SerialState.Inactive
                 currentWait = currentWait + timePerSample
-                If currentWait >= intraByteWait Then
+                If currentWait >= intraByteWait AndAlso serialData.Length > 0 Then
                     ' The start bit is the inverse of the idle level.
                     serial = Toggle(settings.idleState)
                     currentWait = 0.0

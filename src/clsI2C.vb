@@ -176,8 +176,8 @@ Public Class I2cGenerator
                 Exit Select
             Case I2cState.Data
                 ' One data byte per frame; the index advances only once the byte and its
-                ' acknowledge are complete.
-                If (Me.Data(Me.i2cData(Me.i2cDataIndex), I2cAcknowledge.Ack)) Then
+                ' acknowledge are complete. With no text the frame carries no data byte.
+                If Me.i2cData.Length = 0 OrElse (Me.Data(Me.i2cData(Me.i2cDataIndex), I2cAcknowledge.Ack)) Then
                     Me.state = I2cState.Stop
                     Me.i2cDataIndex = Me.i2cDataIndex + 1
                 End If

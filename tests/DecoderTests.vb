@@ -42,6 +42,31 @@ Public Class DecoderTests
     End Sub
 
     <Fact>
+    Public Sub I2CDecodeReadsTheBitsItIsGiven()
+        ' Sent with SDA on bit 1 and SCL on bit 0, the reverse of the decoder's own settings.
+        Dim oGenerator As New I2cGenerator(New I2cAnalyzerSettings With {.sda = 1, .scl = 0}, 4000000)
+        oGenerator.SetupSimulatedData(0.0005, "I2C")
+        Dim oDecode As New I2CDecode(4000000, SystemFonts.DefaultFont)
+        oDecode.StartAnalysis(oGenerator.SampleData, 1, 0)
+        Assert.Contains(oDecode.Results, Function(frame) frame.type = I2CDecode.I2cFrameType.Data AndAlso frame.data = AscW("I"c))
+    End Sub
+
+    <Fact>
+    Public Sub SimulatorsSendNoDataForEmptyText()
+        Dim oGenerator As New I2cGenerator(New I2cAnalyzerSettings, 4000000)
+        oGenerator.SetupSimulatedData(0.0005, "")
+        Dim oDecode As New I2CDecode(4000000, SystemFonts.DefaultFont)
+        oDecode.StartAnalysis(oGenerator.SampleData)
+        Assert.Contains(oDecode.Results, Function(frame) frame.type = I2CDecode.I2cFrameType.Address)
+        Assert.DoesNotContain(oDecode.Results, Function(frame) frame.type = I2CDecode.I2cFrameType.Data)
+
+        Dim oSerial As New SerialDecode(1000000, SystemFonts.DefaultFont)
+        oSerial.SetupSimulatedData(0.01, "")
+        oSerial.StartAnalysis()
+        Assert.Empty(oSerial.Results)
+    End Sub
+
+    <Fact>
     Public Sub SerialDecodeReadsWhatTheSimulatorSends()
         Dim oSerial As New SerialDecode(4000000, SystemFonts.DefaultFont)
         oSerial.SerialSettings.bitRate = 96000
@@ -90,5 +115,17 @@ Public Class DecoderTests
         oDecode.StartAnalysis(oSimulator.SampleData, 0)
         Assert.InRange(oDecode.SerialSettings.bitRate, 19000, 19400)
         Assert.StartsWith("Hello", SerialText(oDecode))
+    End Sub
+
+    <Fact>
+    Public Sub AutobaudWithNoIdleRunMeasuresTheWholeCapture()
+        Dim oDecode As New SerialDecode(1000000, SystemFonts.DefaultFont)
+        oDecode.SerialSettings.useAutobaud = True
+        oDecode.StartAnalysis(New List(Of Byte), 0)
+        Assert.Equal(9600, oDecode.SerialSettings.bitRate)
+        ' The line idles high; 1000 low samples never reach the idle level.
+        oDecode.StartAnalysis(New List(Of Byte)(New Byte(999) {}), 0)
+        Assert.Equal(1000, oDecode.SerialSettings.bitRate)
+        Assert.Empty(oDecode.Results)
     End Sub
 End Class
