@@ -78,18 +78,18 @@ Public Class DSOValueConverters
                 Dim p As String = Prefix
                 Dim fmt As String
                 ' A prefix letter is used when the exponent has one; with no letter and a non-zero
-                ' exponent the significand is shown in e-notation. Three decimals at most, so
+                ' exponent the whole value is shown in e-notation. Three decimals at most, so
                 ' 0.0225 s prints as "22.5 ms".
                 If p = "" Then
                     If mExponent = 0 Then
                         fmt = "{0:0.###} {2}"
                     Else
-                        fmt = "{0:0.###e+0} {2}"
+                        fmt = "{3:0.###e+0} {2}"
                     End If
                 Else
                     fmt = "{0:0.###} {1}{2}"
                 End If
-                Return String.Format(fmt, mSigDigs, p, Unit)
+                Return String.Format(fmt, mSigDigs, p, Unit, Value)
 
             End Get
             Set(value As String)
@@ -111,9 +111,10 @@ Public Class DSOValueConverters
                 Next
                 ' Prefix must be assigned before SigDigs: it sets the exponent, and SigDigs then
                 ' adds the digits' own exponent. For "1500ms": m gives -3, 1500 becomes 1.5 with
-                ' +3, so the value is 1.5 s. More than one character left after the unit is
-                ' stripped makes the Prefix setter throw.
-                Prefix = oth.ToLower.Replace(Unit.ToLower, String.Empty)
+                ' +3, so the value is 1.5 s. The unit is matched in either case and the prefix
+                ' keeps its case, so M stays mega and m milli. More than one character left after
+                ' the unit is stripped makes the Prefix setter throw.
+                Prefix = Regex.Replace(oth, Unit, String.Empty, RegexOptions.IgnoreCase)
                 SigDigs = Double.Parse(exp & digits)
             End Set
         End Property

@@ -27,6 +27,15 @@ Public Class SampleLoaderTests
     End Sub
 
     <Fact>
+    Public Sub ReadingsKeepTheCaseOfTheirPrefix()
+        Assert.Equal(1500000.0, New DSOValueConverters.FormatDSOFrequency("1.5 MHz").Value, 3)
+        Assert.Equal(2000000000.0, New DSOValueConverters.FormatDSOFrequency("2GHz").Value, 3)
+        Assert.Equal(0.0015, New DSOValueConverters.FormatDSOFrequency("1.5 mHz").Value, 9)
+        ' The unit itself may be written in either case.
+        Assert.Equal(0.5, New DSOValueConverters.FormatDSOVoltage("500mv").Value, 9)
+    End Sub
+
+    <Fact>
     Public Sub LoadXMLFileMarksAFileThatIsNotACaptureInvalid()
         Dim notXml As String = Path.GetTempFileName()
         File.WriteAllText(notXml, "<Capture><Profile><triggerMode>AUTO")
