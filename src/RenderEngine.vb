@@ -58,10 +58,12 @@ Public Class RenderEngine
             totalY = ymax - ymin
         End If
 
-        ' Value per pixel row, so the span from ymin to ymax fills the height.
+        ' Value per pixel row, so the span from ymin to ymax fills the height. A flat spectrum
+        ' has no span, so it draws no bars.
         StepY = totalY / leny
 
         For i As Integer = 0 To lenx - 1
+            If StepY = 0 Then Exit For
             'move through the X axis 
             'scale the value for the line length on the screen
             currentY = FFTResults(CInt(Math.Truncate(FFTResults.Length / lenx * i)))
@@ -90,14 +92,20 @@ Public Class RenderEngine
         g.DrawString("Min: " & Ymin_Freq.ToString(".#") & " Hz (±" & StepFFTx.ToString(".#") & ") = " & ymin.ToString(".###"), myFont, myBrush, 1, 1)
         g.DrawString("Max: " & Ymax_Freq.ToString(".#") & " Hz (±" & StepFFTx.ToString(".#") & ") = " & ymax.ToString(".###"), myFont, myBrush, 1, 18)
 
-        ' The bitmap now belongs to the picture box, so only the Graphics object is released here.
+        ' The bitmap now belongs to the picture box; the one it replaces and the drawing objects
+        ' are released here.
+        Dim oldImage As Image = pictureBox.Image
         pictureBox.Image = CType(myBitmap, Image)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         g.Dispose()
+        myBrush.Dispose()
+        myPen.Dispose()
+        myFont.Dispose()
     End Sub
     ''' <summary>
     ''' Draws the samples as a connected line about a centre row. The 32768 divisor maps a signed
     ''' 16-bit range onto half the height each way. Screen y grows downward, so positive samples
-    ''' plot below centre: height 200 and sample 16384 give y 150.
+    ''' are taken from the centre row to plot above it: height 200 and sample 16384 give y 50.
     ''' </summary>
     Public Sub RenderTimeDomain(ByRef pictureBox As PictureBox, ByRef RawSampleData() As Double)
         Dim myBitmap As New Bitmap(pictureBox.Width, pictureBox.Height)
@@ -115,7 +123,7 @@ Public Class RenderEngine
 
         Dim StepY As Double = (0.5 * leny) / 32768
         For i As Integer = 0 To lenx - 1
-            y = CInt(Math.Truncate(BaseY + (RawSampleData(CInt(RawSampleData.Length / lenx * i))) * StepY))
+            y = CInt(Math.Truncate(BaseY - (RawSampleData(CInt(Math.Truncate(RawSampleData.Length / lenx * i)))) * StepY))
             If i = 0 Then
                 lastx = 0
                 lasty = y
@@ -129,8 +137,11 @@ Public Class RenderEngine
 
         Next
 
+        Dim oldImage As Image = pictureBox.Image
         pictureBox.Image = CType(myBitmap, Image)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         g.Dispose()
+        myPen.Dispose()
     End Sub
 
 End Class
