@@ -19,12 +19,12 @@ Module MainProgram
     ' Load saved frame size and mark type from registry. The values
     ' are saved in the system registry under HKCU/Software/VB and
     ' VBA program settings/ first program that is opened. The frame
-    ' size is new for each program that is opened.
-    Public frameSize As Integer = GetSetting(ProductName(), "Appearance", "frameSize")
+    ' size is new for each program that is opened. Before any is saved, both read as 0.
+    Public frameSize As Integer = GetSetting(ProductName(), "Appearance", "frameSize", "0")
     ''' <summary>
     ''' Read once at module initialization from the same Appearance section as frameSize.
     ''' </summary>
-    Public userMarkType As Integer = GetSetting(ProductName(), "Appearance", "markType")
+    Public userMarkType As Integer = GetSetting(ProductName(), "Appearance", "markType", "0")
     Public currentCache As Integer = 1
 
 End Module

@@ -22,9 +22,11 @@ Public Class ProfileInfo
             Me.txtAttenuation.Text = moCapturedData.ProfileInfo.attenuation.Formatted
             Me.txtVoltDiv.Text = moCapturedData.ProfileInfo.voltageDiv.Formatted
             Me.txtTimeDiv.Text = moCapturedData.ProfileInfo.timeDiv.Formatted
-            ' With no sampleDiv, txtSampleDiv keeps whatever it showed before.
+            ' With no sampleDiv, txtSampleDiv is left empty.
             If Not moCapturedData.ProfileInfo.sampleDiv Is Nothing Then
                 Me.txtSampleDiv.Text = moCapturedData.ProfileInfo.sampleDiv.Formatted
+            Else
+                Me.txtSampleDiv.Text = ""
             End If
             Me.txtFirmware.Text = moCapturedData.ProfileInfo.firmware.ToString
             Me.txtFileNumber.Text = moCapturedData.ProfileInfo.fileNumber.ToString

@@ -290,6 +290,7 @@ Public Class ViewingWindow
         End Using
       End If
     Catch ex As Exception
+      MsgBox(ex.Message)
     End Try
   End Sub
   ''' <summary>
@@ -892,7 +893,10 @@ Public Class ViewingWindow
       ' Make a Bitmap object for the clipboard image.
       Dim data As System.Windows.Forms.IDataObject = Clipboard.GetDataObject
       Application.DoEvents()
-      imgScreen = New System.Drawing.Bitmap(CType(data.GetData(DataFormats.Bitmap), System.Drawing.Bitmap))
+      Dim clipImage As System.Drawing.Bitmap = CType(data.GetData(DataFormats.Bitmap), System.Drawing.Bitmap)
+      If imgScreen IsNot Nothing Then imgScreen.Dispose()
+      imgScreen = New System.Drawing.Bitmap(clipImage)
+      clipImage.Dispose()
       Application.DoEvents()
 
       sfdScreenShot.DefaultExt = "*.BMP"

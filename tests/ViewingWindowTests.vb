@@ -78,6 +78,12 @@ Public Class ViewingWindowTests
     End Sub
 
     <Fact>
+    Public Sub AppearanceSettingsReadZeroBeforeAnyIsSaved()
+        Assert.Equal(0, MainProgram.frameSize)
+        Assert.Equal(0, MainProgram.userMarkType)
+    End Sub
+
+    <Fact>
     Public Sub ScaleKnobsTurnWithinTheirLimits()
         OpenCapture(Captures.WriteSine(4000, 0.02, 1000))
         Dim knob As KnobAndButs = Window.xScaleKnob
