@@ -24,9 +24,6 @@ Public Class TimeCursorSave
 
 #Region "Form Handlers"
     Public Sub UpdateValues(ByVal oCapturedata As CapturedData, ByVal CursorSampleOffsetDifference As Double, ByVal intSampleStartIndex As Integer, ByVal intSampleEndIndex As Integer)
-        Dim p1 As DataPoint
-        Dim p2 As DataPoint
-        Dim SampleTimeDifference As Double
         moCapturedata = oCapturedata
 
         '//clear the sample
@@ -34,11 +31,6 @@ Public Class TimeCursorSave
 
         mintSampleStartIndex = intSampleStartIndex
         mintSampleEndIndex = intSampleEndIndex
-
-        p1 = moCapturedata.CursorStartPoint
-        p2 = moCapturedata.CursorEndPoint
-
-        SampleTimeDifference = moCapturedata.ProfileInfo.timeRange / moCapturedata.ProfileInfo.sampleCount
 
         txtStartCursorFileIndex.Text = intSampleStartIndex.ToString
         txtEndCursorFileIndex.Text = intSampleEndIndex.ToString
@@ -51,7 +43,7 @@ Public Class TimeCursorSave
     End Sub
 
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveDataSample.Click
+    Private Sub cmdSaveDataSample_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveDataSample.Click
         If mSampleData.ValidData Then
             '//get new copy so that the save file will not affect the viewer
             Using oLoader As New SampleLoader
@@ -99,7 +91,6 @@ Public Class TimeCursorSave
                     oDataPoint.Seq = intCount
                 End If
 
-                oPoints = mEditCapturedData.Traces.Item(0)
                 oPoints.Value.Add(oDataPoint)
 
                 intCount = intCount + 1
@@ -137,7 +128,7 @@ Public Class TimeCursorSave
         End Using
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCopyDataSample.Click
+    Private Sub cmdCopyDataSample_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCopyDataSample.Click
         mSampleData.Points.Clear()
         ' Both cursor indices are inclusive, so start 10 and end 19 copy 10 points.
         For X As Integer = mintSampleStartIndex To mintSampleEndIndex

@@ -115,7 +115,7 @@ Public Class ViewingWindowTests
         Assert.Equal("1800", oSave.txtStartCursorFileIndex.Text)
         Assert.Equal("2600", oSave.txtEndCursorFileIndex.Text)
         Assert.False(oSave.cmdSaveDataSample.Enabled)
-        Run(oSave, "Button1_Click", oSave.cmdCopyDataSample, EventArgs.Empty)
+        Run(oSave, "cmdCopyDataSample_Click", oSave.cmdCopyDataSample, EventArgs.Empty)
         Assert.True(oSave.cmdSaveDataSample.Enabled)
         Dim copied As Object = Field(oSave, "mSampleData")
         Dim points As List(Of SampleLoader.DataPoint) = copied.GetType().GetField("Points").GetValue(copied)
@@ -133,12 +133,12 @@ Public Class ViewingWindowTests
         Window.TraceCursorEnd.Value = 200
         Run(Window, "DrawTrace")
         Dim oSave As TimeCursorSave = MyProject.Forms.TimeCursorSave
-        Run(oSave, "Button1_Click", oSave.cmdCopyDataSample, EventArgs.Empty)
+        Run(oSave, "cmdCopyDataSample_Click", oSave.cmdCopyDataSample, EventArgs.Empty)
         oSave.chkAdjustHeader.Checked = True
         Dim strFilename As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".XML")
         ' The file dialog and the "File Saved" message are closed as a user would close them.
         ClosingModals(Sub()
-                          Run(oSave, "Button2_Click", oSave.cmdSaveDataSample, EventArgs.Empty)
+                          Run(oSave, "cmdSaveDataSample_Click", oSave.cmdSaveDataSample, EventArgs.Empty)
                           oSave.CursorCopySave.FileName = strFilename
                           Run(oSave, "CursorCopySave_FileOk", oSave.CursorCopySave, New CancelEventArgs)
                       End Sub)
