@@ -56,8 +56,8 @@ Public Class CursorInfo
         Dim dblMinPoint As Double
 
         ' Find out the Min and Max Values of the data
-        dblMaxValue = -((200 - intCursorMax) / VoltsPerTick)    ' Min Physical value
-        dblMinValue = -((200 - intCursorMin) / VoltsPerTick)    ' Max physical Value
+        dblMaxValue = -((200 - intCursorMax) / VoltsPerTick)    ' Max physical value
+        dblMinValue = -((200 - intCursorMin) / VoltsPerTick)    ' Min physical value
 
         ' Calaculate the voltage above the trigger point of the Min and Max
         dblMinPoint = TriggerVoltage - dblMinValue
@@ -77,7 +77,7 @@ Public Class CursorInfo
     ''' Both panels stay unfilled until this runs, because the values arrive only through these
     ''' events.
     ''' </summary>
-    Private Sub CursorStats_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CursorInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Handles Events
         ' ************** Add Event Handeler to Viewing Window to Update information ************************
         AddHandler ViewingWindow.UpdateTimeCursorValues, AddressOf Me.UpdateValuesTime

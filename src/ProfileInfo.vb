@@ -45,23 +45,16 @@ Public Class ProfileInfo
     Private Sub cmdTriggerFind_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdTriggerFind.DoubleClick
         RaiseEvent ZoomTo(ZoomTargets.Trigger, 2)
     End Sub
-    ''' <summary>
-    ''' The Handles clause, not the method name, picks the label: this serves cmdFindMin and raises
-    ''' MinVal.
-    ''' </summary>
-    Private Sub cmdFindMax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFindMin.Click
+    Private Sub cmdFindMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFindMin.Click
         RaiseEvent ZoomTo(ZoomTargets.MinVal, 1)
     End Sub
-    Private Sub cmdFindMax_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdFindMin.DoubleClick
+    Private Sub cmdFindMin_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdFindMin.DoubleClick
         RaiseEvent ZoomTo(ZoomTargets.MinVal, 2)
     End Sub
-    ''' <summary>
-    ''' Serves cmdFindMax, raising Maxval.
-    ''' </summary>
-    Private Sub cmdFindMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFindMax.Click
+    Private Sub cmdFindMax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFindMax.Click
         RaiseEvent ZoomTo(ZoomTargets.Maxval, 1)
     End Sub
-    Private Sub cmdFindMin_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdFindMax.DoubleClick
+    Private Sub cmdFindMax_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdFindMax.DoubleClick
         RaiseEvent ZoomTo(ZoomTargets.Maxval, 2)
     End Sub
 End Class
