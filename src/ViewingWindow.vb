@@ -388,59 +388,57 @@ Public Class ViewingWindow
             For Each oTraceData As SampleLoader.Points In moCapturedData.Traces
               ' do we draw the trace?
               If moTraceConfigs(sequence).DrawTrace Then
-                If moTraceConfigs(sequence).DrawTrace Then
-                  color = moTraceConfigs(sequence).ScopeColour
-                  Using trace As Pen = New Pen(color, 1)
-                    ' Screen y grows downward from 0 to 400, so a reading is flipped against 400.
-                    ' With Offset at 200, a 0 V sample sits at y = 200, mid-screen. The product is
-                    ' rounded to whole pixels before the offset is added.
-                    cVoltage1 = 400 - (CInt(oTraceData.Value(StartPoint.Value).Val * yMultiplier) + Offset.Value)
-                    cTimeIndex1 = 0
-                    cTimeIndex2 = 0
-                    Dim bFound As Boolean = False
-                    Dim bFoundStart As Boolean = False
-                    ' The loop always walks to the last sample, and only the cTimeIndex1 <= 800
-                    ' test limits drawing. Cost therefore grows with sampleCount, not with the
-                    ' visible width.
-                    For pointIndex As Integer = StartPoint.Value To moCapturedData.ProfileInfo.sampleCount - 1 '  start with what we can see, sometimes this includes a full list of samples
-                      If cTimeIndex1 <= 800 Then
-                        cVoltage2 = 400 - (CInt(oTraceData.Value(pointIndex).Val * yMultiplier) + Offset.Value)
-                        screengraph.DrawLine(trace, CInt(cTimeIndex1), cVoltage1, CInt(cTimeIndex2), cVoltage2)
-                        ' do we need to calculate the cursor?
-                        If Not bFoundStart Then
-                          ' Cursors are pixel columns. A cursor is matched to the first sample
-                          ' whose segment from cTimeIndex1 to cTimeIndex2 covers its column. The
-                          ' flags are reset for every trace, so with several traces drawn the last
-                          ' drawn trace supplies the cursor samples.
-                          If TraceCursorStart.Value >= CInt(cTimeIndex1) Then
-                            If TraceCursorStart.Value <= CInt(cTimeIndex2) Then
-                              moCapturedData.CursorStartPoint = oTraceData.Value(pointIndex)
-                              bFoundStart = True
-                            End If
+                color = moTraceConfigs(sequence).ScopeColour
+                Using trace As Pen = New Pen(color, 1)
+                  ' Screen y grows downward from 0 to 400, so a reading is flipped against 400.
+                  ' With Offset at 200, a 0 V sample sits at y = 200, mid-screen. The product is
+                  ' rounded to whole pixels before the offset is added.
+                  cVoltage1 = 400 - (CInt(oTraceData.Value(StartPoint.Value).Val * yMultiplier) + Offset.Value)
+                  cTimeIndex1 = 0
+                  cTimeIndex2 = 0
+                  Dim bFoundEnd As Boolean = False
+                  Dim bFoundStart As Boolean = False
+                  ' The loop always walks to the last sample, and only the cTimeIndex1 <= 800
+                  ' test limits drawing. Cost therefore grows with sampleCount, not with the
+                  ' visible width.
+                  For pointIndex As Integer = StartPoint.Value To moCapturedData.ProfileInfo.sampleCount - 1 '  start with what we can see, sometimes this includes a full list of samples
+                    If cTimeIndex1 <= 800 Then
+                      cVoltage2 = 400 - (CInt(oTraceData.Value(pointIndex).Val * yMultiplier) + Offset.Value)
+                      screengraph.DrawLine(trace, CInt(cTimeIndex1), cVoltage1, CInt(cTimeIndex2), cVoltage2)
+                      ' do we need to calculate the cursor?
+                      If Not bFoundStart Then
+                        ' Cursors are pixel columns. A cursor is matched to the first sample
+                        ' whose segment from cTimeIndex1 to cTimeIndex2 covers its column. The
+                        ' flags are reset for every trace, so with several traces drawn the last
+                        ' drawn trace supplies the cursor samples.
+                        If TraceCursorStart.Value >= CInt(cTimeIndex1) Then
+                          If TraceCursorStart.Value <= CInt(cTimeIndex2) Then
+                            moCapturedData.CursorStartPoint = oTraceData.Value(pointIndex)
+                            bFoundStart = True
                           End If
                         End If
-                        If Not bFound Then
-                          If TraceCursorEnd.Value >= CInt(cTimeIndex1) Then
-                            If TraceCursorEnd.Value <= CInt(cTimeIndex2) Then
-                              moCapturedData.CursorEndPoint = oTraceData.Value(pointIndex)
-                              bFound = True
-                            End If
-                          End If
-                        End If
-
-                        ' Drawn for each visible trace whose sample carries the trigger index.
-                        If oTraceData.Value(pointIndex).Seq = moCapturedData.ProfileInfo.triggerIndex Then
-                          Using triggertrace As Pen = New Pen(Brushes.GreenYellow, 1)
-                            screengraph.DrawLine(triggertrace, CInt(cTimeIndex2), 0, CInt(cTimeIndex2), 400)
-                          End Using
-                        End If
-                        cTimeIndex1 = cTimeIndex2
-                        cVoltage1 = cVoltage2
-                        cTimeIndex2 += (xMultiplier * SampleRate)
                       End If
-                    Next
-                  End Using
-                End If
+                      If Not bFoundEnd Then
+                        If TraceCursorEnd.Value >= CInt(cTimeIndex1) Then
+                          If TraceCursorEnd.Value <= CInt(cTimeIndex2) Then
+                            moCapturedData.CursorEndPoint = oTraceData.Value(pointIndex)
+                            bFoundEnd = True
+                          End If
+                        End If
+                      End If
+
+                      ' Drawn for each visible trace whose sample carries the trigger index.
+                      If oTraceData.Value(pointIndex).Seq = moCapturedData.ProfileInfo.triggerIndex Then
+                        Using triggertrace As Pen = New Pen(Brushes.GreenYellow, 1)
+                          screengraph.DrawLine(triggertrace, CInt(cTimeIndex2), 0, CInt(cTimeIndex2), 400)
+                        End Using
+                      End If
+                      cTimeIndex1 = cTimeIndex2
+                      cVoltage1 = cVoltage2
+                      cTimeIndex2 += (xMultiplier * SampleRate)
+                    End If
+                  Next
+                End Using
               End If
               sequence += 1
             Next
@@ -477,7 +475,6 @@ Public Class ViewingWindow
         ' stays 0 for every trace. The array is reused, with each drawn trace overwriting the
         ' first sampleCount entries.
         Dim din((moCapturedData.ProfileInfo.sampleCount)) As Double
-        Dim xValues As Double()
         Dim result As FFT.FFTResults
         Dim sequence As Integer = 0
         Dim color As System.Drawing.Color
@@ -491,7 +488,6 @@ Public Class ViewingWindow
             Next
 
             result = FFT.Transform(din)
-            xValues = result.Decibel
             ' sampleCount / timeRange is samples per second; 4000 samples over 0.02 s gives
             ' 200000. Each drawn trace renders into the same two picture boxes in its
             ' AnalysisColour.
@@ -555,7 +551,7 @@ Public Class ViewingWindow
           gridpen.DashStyle = System.Drawing.Drawing2D.DashStyle.Dash
           screengraph.DrawLine(gridpen, TraceCursorEnd.Value, 0, TraceCursorEnd.Value, 400)
         End Using
-        Dim pxDiv As String = String.Empty
+        Dim Timelabel As String = String.Empty
         Dim Voltagelabel As String = String.Empty
         ' The unit strings carry the decade as literal zeros: knob 5 with index 2 reads "5"
         ' followed by "00 mV Div", that is 500 mV per division.
@@ -578,17 +574,17 @@ Public Class ViewingWindow
         If Not xScale.SelectedItem Is Nothing Then
           Select Case xScale.SelectedIndex
             Case 0
-              pxDiv = " us Div"
+              Timelabel = " us Div"
             Case 1
-              pxDiv = "0 us Div"
+              Timelabel = "0 us Div"
             Case 2
-              pxDiv = "00 us Div"
+              Timelabel = "00 us Div"
             Case 3
-              pxDiv = " ms Div"
+              Timelabel = " ms Div"
             Case 4
-              pxDiv = "0 ms Div"
+              Timelabel = "0 ms Div"
             Case 5
-              pxDiv = "00 ms Div"
+              Timelabel = "00 ms Div"
           End Select
         End If
         labeltext = String.Empty
@@ -610,14 +606,14 @@ Public Class ViewingWindow
         For cx = 50 To 750 Step 50
           ' Time labels count divisions from the left edge of the screen, not from the trigger or
           ' the start of capture.
-          labeltext = (Math.Abs(numOfDiv * xScaleKnob.value)).ToString("####") & pxDiv.Replace("Div", String.Empty).Trim
+          labeltext = (Math.Abs(numOfDiv * xScaleKnob.value)).ToString("####") & Timelabel.Replace("Div", String.Empty).Trim
           labelsize = screengraph.MeasureString(labeltext, Font)
           screengraph.DrawString(labeltext, Font, Brushes.SpringGreen, cx - (labelsize.Width / 2), 400 - labelsize.Height)
           numOfDiv += 1
         Next
 
         txtYScaleKnobValue.Text = yScaleKnob.value.ToString & Voltagelabel
-        txtXScaleKnobValue.Text = xScaleKnob.value.ToString & pxDiv
+        txtXScaleKnobValue.Text = xScaleKnob.value.ToString & Timelabel
       End Using
     Catch ex As Exception
       MsgBox(ex.Message)
@@ -628,17 +624,17 @@ Public Class ViewingWindow
     Return encoding.GetBytes(str)
   End Function
   ''' <summary>
-  ''' Writes DefaultConfig.xml beside the executable on every close, and Form1_Load reads it back on
+  ''' Writes DefaultConfig.xml beside the executable on every close, and ViewingWindow_Load reads it back on
   ''' the next start. SaveConfigSettings has no Try, so a write failure here is not caught.
   ''' </summary>
-  Private Sub DSOXMLReader_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+  Private Sub ViewingWindow_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
     Dim DefaultConfig As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath) & System.IO.Path.DirectorySeparatorChar & "DefaultConfig.xml"
     SaveConfigSettings(DefaultConfig)
 
     TimeCursorSave.Close()
     TimeCursorSave.Dispose()
   End Sub
-  Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+  Private Sub ViewingWindow_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     Dim DefaultConfig As String
 
     AddHandler DataWindow.ZoomTo, AddressOf ZoomTo
@@ -680,28 +676,28 @@ Public Class ViewingWindow
   ''' </summary>
   Private Sub ZoomTo(ByVal Target As ProfileInfo.ZoomTargets, ByVal ClickCount As Integer)
     Try
-      Dim pixelsperscreendivision As Integer
+      Dim samplesPerHalfScreen As Integer
       Select Case Target
         Case ProfileInfo.ZoomTargets.Maxval
           If ClickCount = 1 Then
             StartPoint.Value = moCapturedData.MaxIndex
           Else
-            pixelsperscreendivision = 400 / (xMultiplier * SampleRate)
-            StartPoint.Value = (moCapturedData.MaxIndex) - pixelsperscreendivision
+            samplesPerHalfScreen = 400 / (xMultiplier * SampleRate)
+            StartPoint.Value = (moCapturedData.MaxIndex) - samplesPerHalfScreen
           End If
         Case ProfileInfo.ZoomTargets.MinVal
           If ClickCount = 1 Then
             StartPoint.Value = moCapturedData.MinIndex
           Else
-            pixelsperscreendivision = 400 / (xMultiplier * SampleRate)
-            StartPoint.Value = (moCapturedData.MinIndex) - pixelsperscreendivision
+            samplesPerHalfScreen = 400 / (xMultiplier * SampleRate)
+            StartPoint.Value = (moCapturedData.MinIndex) - samplesPerHalfScreen
           End If
         Case ProfileInfo.ZoomTargets.Trigger
           If ClickCount = 1 Then
             StartPoint.Value = moCapturedData.ProfileInfo.triggerIndex
           Else
-            pixelsperscreendivision = 400 / (xMultiplier * SampleRate)
-            StartPoint.Value = (moCapturedData.ProfileInfo.triggerIndex) - pixelsperscreendivision
+            samplesPerHalfScreen = 400 / (xMultiplier * SampleRate)
+            StartPoint.Value = (moCapturedData.ProfileInfo.triggerIndex) - samplesPerHalfScreen
           End If
       End Select
       DrawGrid()
@@ -830,10 +826,9 @@ Public Class ViewingWindow
   ''' Only shows the dialog; the file is loaded in ofdData_FileOk.
   ''' </summary>
   Private Sub OpenFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
-    Dim dr As DialogResult
     ofdData.DefaultExt = "*.XML"
     ofdData.Filter = "DSO Nano XML (*.XML)|*.XML"
-    dr = Me.ofdData.ShowDialog
+    Me.ofdData.ShowDialog()
   End Sub
   Private Sub SaveAsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAsToolStripMenuItem.Click
     Dim fi As FileInfo
@@ -850,15 +845,14 @@ Public Class ViewingWindow
       MsgBox("You have not loaded a file into the system yet")
     End If
   End Sub
-  Private Sub ExitToolsStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+  Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
     Me.Close()
   End Sub
   Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
     AboutBox.ShowDialog()
   End Sub
   Private Sub OpenToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem1.Click
-    Dim dr As DialogResult
-    dr = Me.ofdConfig.ShowDialog
+    Me.ofdConfig.ShowDialog()
   End Sub
   Private Sub ofdData_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ofdData.FileOk
     Dim oData As SampleLoader.CapturedData
@@ -930,8 +924,7 @@ Public Class ViewingWindow
     imgScreen.Save(sfdScreenShot.FileName, format)
   End Sub
   Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
-    Dim dr As DialogResult
-    dr = Me.sfdConfig.ShowDialog
+    Me.sfdConfig.ShowDialog()
   End Sub
   Private Sub ofdConfig_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ofdConfig.FileOk
     Try
@@ -1005,14 +998,14 @@ Public Class ViewingWindow
       End If
     End Using
   End Sub
-  Private Sub sfcConfig_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles sfdConfig.FileOk
+  Private Sub sfdConfig_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles sfdConfig.FileOk
     Try
       SaveConfigSettings(sfdConfig.FileName)
     Catch ex As Exception
       MsgBox(ex.Message)
     End Try
   End Sub
-  Private Sub TraceConfigurationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditTraceParametersToolStripMenuItem.Click
+  Private Sub EditTraceParametersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditTraceParametersToolStripMenuItem.Click
     TraceConfiguration.Show()
   End Sub
 

@@ -171,9 +171,9 @@ Public Class ViewingWindowTests
     Public Sub TraceParametersStayWithTheWindowAfterClosing()
         OpenCapture(Captures.WriteSine(4000, 0.02, 1000))
         Dim oTraceConfiguration As TraceConfiguration = MyProject.Forms.TraceConfiguration
-        Run(Window, "TraceConfigurationToolStripMenuItem_Click", Window.EditTraceParametersToolStripMenuItem, EventArgs.Empty)
+        Run(Window, "EditTraceParametersToolStripMenuItem_Click", Window.EditTraceParametersToolStripMenuItem, EventArgs.Empty)
         oTraceConfiguration.Close()
-        Run(Window, "TraceConfigurationToolStripMenuItem_Click", Window.EditTraceParametersToolStripMenuItem, EventArgs.Empty)
+        Run(Window, "EditTraceParametersToolStripMenuItem_Click", Window.EditTraceParametersToolStripMenuItem, EventArgs.Empty)
         Assert.Same(oTraceConfiguration, MyProject.Forms.TraceConfiguration)
         Assert.Same(oTraceConfiguration.TraceConfig1, CType(Field(Window, "moTraceConfigs"), List(Of TraceConfig))(0))
         ' Unticking Input 1 takes it out of the spectra.
@@ -196,7 +196,7 @@ Public Class ViewingWindowTests
         Window.LaInputSettings3.SignalType = LAStyles.Serial
         MyProject.Forms.TraceConfiguration.TraceConfig2.ScopeColour = Color.Red
         Window.sfdConfig.FileName = strConfig
-        Run(Window, "sfcConfig_FileOk", Window.sfdConfig, New CancelEventArgs)
+        Run(Window, "sfdConfig_FileOk", Window.sfdConfig, New CancelEventArgs)
 
         Window.xScaleKnob.value = 3
         Window.Offset.Value = 100
