@@ -133,16 +133,16 @@ Public Class I2CDecode
     Public Sub StartAnalysis(ByVal Data As List(Of Byte), ByVal sdaBit As Integer, sclBit As Integer)
         ' The And 7 keeps the bit index inside one sample byte. For example, sdaBit 9 gives bit 1
         ' and mask 0x02. The bits go into the settings, which DecodeI2c reads.
-        sdaMask = CType(&H1 << (sdaBit And 7), Byte)
-        sclMask = CType(&H1 << (sclBit And 7), Byte)
+        sdaMask = &H1 << (sdaBit And 7)
+        sclMask = &H1 << (sclBit And 7)
         settings = New I2cAnalyzerSettings With {.sda = sdaBit And 7, .scl = sclBit And 7}
         DataStream = Data
         DecodeI2c()
     End Sub
 
     Public Sub StartAnalysis(ByVal sdaBit As Integer, sclBit As Integer)
-        sdaMask = CType(&H1 << (sdaBit And 7), Byte)
-        sclMask = CType(&H1 << (sclBit And 7), Byte)
+        sdaMask = &H1 << (sdaBit And 7)
+        sclMask = &H1 << (sclBit And 7)
         settings = New I2cAnalyzerSettings With {.sda = sdaBit And 7, .scl = sclBit And 7}
         DecodeI2c()
     End Sub
@@ -162,46 +162,44 @@ Public Class I2CDecode
     ''' </summary>
     Public Sub RenderMarkers(ByVal dcs As Graphics, ByVal xOffset As Integer, ByVal Scale As Double, ByVal yOffset As Integer)
         ' Definicao de Constantes para render
-        Dim oChug As I2cFrame
-        Dim oChDisRender As FormattedText = New FormattedText(dcs, "Que ->", System.Globalization.CultureInfo.InvariantCulture, FlowDirection.LeftToRight, oFont, Brushes.Red)
-        Dim ioffset, ChugWidthN, RenderedWidth, DisplayChug, MarkerHeight, YoffSetSetN, iXoffSet, YoffsetS As Integer
-        Dim SetupRender, iDRender, iARender, Ack_LA, asRendern, Aseqslave, Aseqread As String
-        ioffset = 0
-        For ichug As Integer = ioffset To frameList.Count - 1
-            oChug = frameList(ichug)
+        Dim frame As I2cFrame
+        Dim markerText As FormattedText
+        Dim frameLeft, markerWidth, frameWidth, MarkerHeight, cornerDiameter, markerLeft As Integer
+        Dim addressText, dataText, addressSentence, ackText, dataSentence As String
+        For frameIndex As Integer = 0 To frameList.Count - 1
+            frame = frameList(frameIndex)
             'Calculo de coordenadas Origem laut call
-            DisplayChug = (oChug.displayEndingSample - oChug.displayStartingSample) * Scale
+            frameWidth = (frame.displayEndingSample - frame.displayStartingSample) * Scale
 
             ' Start and Stop frames have zero width, so they skip the 20-pixel minimum.
-            If (DisplayChug >= 20 Or oChug.type = I2CDecode.I2cFrameType.Start Or oChug.type = I2CDecode.I2cFrameType.[Stop]) Then
+            If (frameWidth >= 20 Or frame.type = I2CDecode.I2cFrameType.Start Or frame.type = I2CDecode.I2cFrameType.[Stop]) Then
 
-                ChugWidthN = oChug.displayStartingSample * Scale
+                frameLeft = frame.displayStartingSample * Scale
                 ' A frame is drawn only when it lies wholly inside the window. Frames that cross
                 ' either edge are skipped.
-                If (ChugWidthN - (xOffset * Scale) + DisplayChug > 800) Then
+                If (frameLeft - (xOffset * Scale) + frameWidth > 800) Then
 
-                ElseIf (ChugWidthN < (xOffset * Scale)) Then
+                ElseIf (frameLeft < (xOffset * Scale)) Then
 
                 Else
                     ' Rendere legend
                     'Arc specification
                     'Definicao padrao
-                    RenderedWidth = CInt(Math.Truncate(CDec(DisplayChug)))
+                    markerWidth = frameWidth
                     MarkerHeight = 20
                     ' The corner diameter is half the height, so 10 for a 20-pixel marker.
-                    YoffSetSetN = MarkerHeight / 2
-                    YoffsetS = yOffset
-                    ' This is the frame's left edge in view pixels. RenderedWidth equals the
-                    ' truncated width here, so the result is about the start pixel.
-                    iXoffSet = CInt(ChugWidthN + (DisplayChug / 2) - (RenderedWidth / 2)) - CInt(xOffset * Scale)
+                    cornerDiameter = MarkerHeight / 2
+                    ' This is the frame's left edge in view pixels. markerWidth equals frameWidth
+                    ' here, so the result is about the start pixel.
+                    markerLeft = CInt(frameLeft + (frameWidth / 2) - (markerWidth / 2)) - CInt(xOffset * Scale)
 
 
                     'Se passar do limite a esquerda
-                    If (iXoffSet < 0) Then
+                    If (markerLeft < 0) Then
 
                         Continue For
                     End If
-                    Select Case oChug.type
+                    Select Case frame.type
                         Case I2CDecode.I2cFrameType.Start
 
 
@@ -209,66 +207,64 @@ Public Class I2CDecode
                             ' Scale 1 or below nothing is drawn, even though the label was already
                             ' built.
                             If (Scale > 2) Then
-                                oChDisRender = New FormattedText(dcs, "Start", System.Globalization.CultureInfo.InvariantCulture, FlowDirection.LeftToRight, Me.oFont, Brushes.Green)
+                                markerText = New FormattedText(dcs, "Start", System.Globalization.CultureInfo.InvariantCulture, FlowDirection.LeftToRight, Me.oFont, Brushes.Green)
                             Else
-                                oChDisRender = New FormattedText(dcs, "S", System.Globalization.CultureInfo.InvariantCulture, FlowDirection.LeftToRight, Me.oFont, Brushes.Green)
+                                markerText = New FormattedText(dcs, "S", System.Globalization.CultureInfo.InvariantCulture, FlowDirection.LeftToRight, Me.oFont, Brushes.Green)
                             End If
                             If (Scale <= 1) Then
                                 Continue For
                             End If
                             ' A zero-width frame has no span of its own, so the marker is the text
                             ' width plus 4 and is centred on the frame point.
-                            RenderedWidth = oChDisRender.Size.Width + 4
-                            DrawPlaceMarker(dcs, iXoffSet - (RenderedWidth / 2), YoffsetS, RenderedWidth, MarkerHeight, YoffSetSetN, Pens.White)
-                            dcs.DrawString(oChDisRender.Text, oChDisRender.Font, oChDisRender.Brush, New Point(CInt((ChugWidthN + (DisplayChug / 2)) - ((oChDisRender.Size.Width) / 2)) - CInt(xOffset * Scale), CInt((YoffsetS + (MarkerHeight / 2)) - ((oChDisRender.Size.Height) / 2))))
+                            markerWidth = markerText.Size.Width + 4
+                            DrawPlaceMarker(dcs, markerLeft - (markerWidth / 2), yOffset, markerWidth, MarkerHeight, cornerDiameter, Pens.White)
+                            dcs.DrawString(markerText.Text, markerText.Font, markerText.Brush, New Point(CInt((frameLeft + (frameWidth / 2)) - ((markerText.Size.Width) / 2)) - CInt(xOffset * Scale), CInt((yOffset + (MarkerHeight / 2)) - ((markerText.Size.Height) / 2))))
                             Continue For
 
 
                         Case I2CDecode.I2cFrameType.[Stop]
                             If (Scale > 2) Then
-                                oChDisRender = New FormattedText(dcs, "Stop", System.Globalization.CultureInfo.InvariantCulture, FlowDirection.LeftToRight, Me.oFont, Brushes.Red)
+                                markerText = New FormattedText(dcs, "Stop", System.Globalization.CultureInfo.InvariantCulture, FlowDirection.LeftToRight, Me.oFont, Brushes.Red)
                             Else
-                                oChDisRender = New FormattedText(dcs, "P", System.Globalization.CultureInfo.InvariantCulture, FlowDirection.LeftToRight, Me.oFont, Brushes.Red)
+                                markerText = New FormattedText(dcs, "P", System.Globalization.CultureInfo.InvariantCulture, FlowDirection.LeftToRight, Me.oFont, Brushes.Red)
                             End If
                             If (Scale <= 1) Then
                                 Continue For
                             End If
 
-                            RenderedWidth = oChDisRender.Size.Width + 4
-                            DrawPlaceMarker(dcs, iXoffSet - (RenderedWidth / 2), YoffsetS, RenderedWidth, MarkerHeight, YoffSetSetN, Pens.White)
-                            dcs.DrawString(oChDisRender.Text, oChDisRender.Font, oChDisRender.Brush, New Point(CInt((ChugWidthN + (DisplayChug / 2)) - ((oChDisRender.Size.Width) / 2)) - CInt(xOffset * Scale), CInt((YoffsetS + (MarkerHeight / 2)) - ((oChDisRender.Size.Height) / 2))))
+                            markerWidth = markerText.Size.Width + 4
+                            DrawPlaceMarker(dcs, markerLeft - (markerWidth / 2), yOffset, markerWidth, MarkerHeight, cornerDiameter, Pens.White)
+                            dcs.DrawString(markerText.Text, markerText.Font, markerText.Brush, New Point(CInt((frameLeft + (frameWidth / 2)) - ((markerText.Size.Width) / 2)) - CInt(xOffset * Scale), CInt((yOffset + (MarkerHeight / 2)) - ((markerText.Size.Height) / 2))))
                             Continue For
 
                         Case I2CDecode.I2cFrameType.Address
-                            iARender = String.Empty
-                            Ack_LA = String.Empty
-                            If (oChug.acknowledge = I2cAcknowledge.Ack) Then
-                                Ack_LA = "ACK"
+                            If (frame.acknowledge = I2cAcknowledge.Ack) Then
+                                ackText = "ACK"
                             Else
-                                Ack_LA = "No ACK"
+                                ackText = "No ACK"
                             End If
 
-                            Aseqslave = GetFormattedStringStrictNumeric(oChug.address)
-                            If (oChug.direction = I2cDirection.Read) Then
-                                iARender = "Setup read from " & (Aseqslave & ". +" & Ack_LA)
+                            addressText = GetFormattedStringStrictNumeric(frame.address)
+                            If (frame.direction = I2cDirection.Read) Then
+                                addressSentence = "Setup read from " & (addressText & ". +" & ackText)
 
                             Else
-                                iARender = "Setup write to " & (Aseqslave & ". +" & Ack_LA)
+                                addressSentence = "Setup write to " & (addressText & ". +" & ackText)
                             End If
                             ' Only frames wider than 150 pixels get the full sentence. Narrower
                             ' frames show just the bracketed hex value.
-                            If (DisplayChug > 150) Then
-                                oChDisRender = New FormattedText(dcs, iARender, _
+                            If (frameWidth > 150) Then
+                                markerText = New FormattedText(dcs, addressSentence, _
                                                                  System.Globalization.CultureInfo.InvariantCulture, FlowDirection.LeftToRight, Me.oFont, Brushes.AliceBlue)
                             Else
-                                oChDisRender = New FormattedText(dcs, "[" & Aseqslave & "]", _
+                                markerText = New FormattedText(dcs, "[" & addressText & "]", _
                                                                  System.Globalization.CultureInfo.InvariantCulture, FlowDirection.LeftToRight, Me.oFont, Brushes.AliceBlue)
                             End If
 
                             'Calculo extra no c
-                            RenderedWidth = Math.Max(CInt(oChDisRender.Size.Width), RenderedWidth)
-                            DrawPlaceMarker(dcs, iXoffSet, YoffsetS, RenderedWidth, MarkerHeight, YoffSetSetN, Pens.White)
-                            dcs.DrawString(oChDisRender.Text, oChDisRender.Font, oChDisRender.Brush, New Point(CInt((ChugWidthN + (DisplayChug / 2)) - ((oChDisRender.Size.Width) / 2)) - CInt(xOffset * Scale), CInt((YoffsetS + (MarkerHeight / 2)) - ((oChDisRender.Size.Height) / 2))))
+                            markerWidth = Math.Max(CInt(markerText.Size.Width), markerWidth)
+                            DrawPlaceMarker(dcs, markerLeft, yOffset, markerWidth, MarkerHeight, cornerDiameter, Pens.White)
+                            dcs.DrawString(markerText.Text, markerText.Font, markerText.Brush, New Point(CInt((frameLeft + (frameWidth / 2)) - ((markerText.Size.Width) / 2)) - CInt(xOffset * Scale), CInt((yOffset + (MarkerHeight / 2)) - ((markerText.Size.Height) / 2))))
                             Continue For
                         ' Data frames fall through to the drawing code after the Select. Any other
                         ' type is skipped.
@@ -277,35 +273,33 @@ Public Class I2CDecode
                             Continue For
                     End Select
 
-                    asRendern = String.Empty
-                    Aseqread = String.Empty
-                    If (oChug.acknowledge = I2cAcknowledge.Ack) Then
-                        Aseqread = "ACK"
+                    If (frame.acknowledge = I2cAcknowledge.Ack) Then
+                        ackText = "ACK"
                     Else
-                        Aseqread = "No ACK"
+                        ackText = "No ACK"
                     End If
 
-                    SetupRender = GetFormattedStringStrictNumeric(oChug.address)
+                    addressText = GetFormattedStringStrictNumeric(frame.address)
 
-                    iDRender = GetFormattedString(oChug.data)
-                    If (oChug.direction = I2cDirection.Read) Then
-                        asRendern = "Read " & iDRender & " from " & SetupRender & ". +" & Aseqread
+                    dataText = GetFormattedString(frame.data)
+                    If (frame.direction = I2cDirection.Read) Then
+                        dataSentence = "Read " & dataText & " from " & addressText & ". +" & ackText
                     Else
-                        asRendern = "Wrote " & iDRender & " to " & SetupRender & ". +" & Aseqread
+                        dataSentence = "Wrote " & dataText & " to " & addressText & ". +" & ackText
                     End If
 
-                    If (DisplayChug > 150) Then
-                        oChDisRender = New FormattedText(dcs, asRendern, _
+                    If (frameWidth > 150) Then
+                        markerText = New FormattedText(dcs, dataSentence, _
                         System.Globalization.CultureInfo.InvariantCulture, FlowDirection.LeftToRight, Me.oFont, Brushes.Wheat)
                     Else
-                        oChDisRender = New FormattedText(dcs, "[" & iDRender & "]", _
+                        markerText = New FormattedText(dcs, "[" & dataText & "]", _
                         System.Globalization.CultureInfo.InvariantCulture, FlowDirection.LeftToRight, Me.oFont, Brushes.Wheat)
                     End If
                     ' The marker is never narrower than the frame, and it widens when the text is
                     ' longer.
-                    RenderedWidth = Math.Max(CInt(oChDisRender.Size.Width), RenderedWidth)
-                    DrawPlaceMarker(dcs, iXoffSet, YoffsetS, RenderedWidth, MarkerHeight, YoffSetSetN, Pens.White)
-                    dcs.DrawString(oChDisRender.Text, oChDisRender.Font, oChDisRender.Brush, New Point(CInt((ChugWidthN + (DisplayChug / 2)) - ((oChDisRender.Size.Width) / 2)) - CInt(xOffset * Scale), CInt((YoffsetS + (MarkerHeight / 2)) - ((oChDisRender.Size.Height) / 2))))
+                    markerWidth = Math.Max(CInt(markerText.Size.Width), markerWidth)
+                    DrawPlaceMarker(dcs, markerLeft, yOffset, markerWidth, MarkerHeight, cornerDiameter, Pens.White)
+                    dcs.DrawString(markerText.Text, markerText.Font, markerText.Brush, New Point(CInt((frameLeft + (frameWidth / 2)) - ((markerText.Size.Width) / 2)) - CInt(xOffset * Scale), CInt((yOffset + (MarkerHeight / 2)) - ((markerText.Size.Height) / 2))))
 
                 End If
             End If
@@ -322,7 +316,7 @@ Public Class I2CDecode
     ''' returns None. Start is SDA falling while SCL stays high, and Stop is SDA rising while SCL
     ''' stays high. A data bit is read at an SCL rising edge.
     ''' </summary>
-    Private Function Chug(ByVal sda As XMLDataViewer.Binary, ByVal scl As XMLDataViewer.Binary) As I2CDecode.ChugResults
+    Private Function Chug(ByVal sda As Binary, ByVal scl As Binary) As I2CDecode.ChugResults
         If (firstChug) Then
             lastScl = scl
             lastSda = sda
@@ -386,9 +380,9 @@ Public Class I2CDecode
         Dim bitNumber As Integer = 0
         ' Each byte in DataStream is one time step, and its index is the sample position stored in
         ' the frames.
-        For i As Integer = 0 To dataLength - 1 Step +1
+        For i As Integer = 0 To dataLength - 1
             Dim val As Int32 = DataStream.Item(i)
-            Dim data As XMLDataViewer.Binary, scl As XMLDataViewer.Binary
+            Dim data As Binary, scl As Binary
 
             If ((val And dataMask) <> 0) Then
                 data = Binary.High
@@ -414,14 +408,14 @@ Public Class I2CDecode
                     ' Start and Stop frames span a single sample, with -1 for address and data and
                     ' no clock edges. Their direction is taken from the last address frame, or
                     ' Read if there was none.
-                    frameList.Add(New I2cFrame(i, (i), I2cFrameType.Start, frameDirection, I2cAcknowledge.NoAck, -1, -1, Nothing))
+                    frameList.Add(New I2cFrame(i, i, I2cFrameType.Start, frameDirection, I2cAcknowledge.NoAck, -1, -1, Nothing))
                 ElseIf (chugResult = ChugResults.Stop) Then
                     dataByte = 0
                     addressByte = 0
                     bitNumber = 0
                     clockSamples.Clear()
                     decodeState = I2cState.Initial
-                    frameList.Add(New I2cFrame((i), (i), I2cFrameType.Stop, frameDirection, I2cAcknowledge.NoAck, -1, -1, Nothing))
+                    frameList.Add(New I2cFrame(i, i, I2cFrameType.Stop, frameDirection, I2cAcknowledge.NoAck, -1, -1, Nothing))
                 Else
                     Select Case (decodeState)
 
@@ -460,7 +454,7 @@ Public Class I2CDecode
                                 End If
                                 ' clockSamples holds all nine rising edges of the address frame:
                                 ' seven address bits, R/W and ACK.
-                                frameList.Add(New I2cFrame(startSample, (endSample), I2cFrameType.Address, frameDirection, i2cAck, addressByte, -1, clockSamples.ToArray()))
+                                frameList.Add(New I2cFrame(startSample, endSample, I2cFrameType.Address, frameDirection, i2cAck, addressByte, -1, clockSamples.ToArray()))
                                 dataByte = 0
                                 bitNumber = 0
                                 clockSamples.Clear()
@@ -488,7 +482,7 @@ Public Class I2CDecode
                                 If (chugResult = ChugResults.DataHigh) Then
                                     i2cAck = I2cAcknowledge.NoAck
                                 End If
-                                frameList.Add(New I2cFrame(startSample, (endSample), I2cFrameType.Data, frameDirection, i2cAck, addressByte, dataByte, clockSamples.ToArray()))
+                                frameList.Add(New I2cFrame(startSample, endSample, I2cFrameType.Data, frameDirection, i2cAck, addressByte, dataByte, clockSamples.ToArray()))
                                 dataByte = 0
                                 bitNumber = 0
                                 clockSamples.Clear()
@@ -499,7 +493,7 @@ Public Class I2CDecode
         Next
     End Sub
 
-    Private Function GetEdge(ByVal newValue As XMLDataViewer.Binary, ByVal oldValue As XMLDataViewer.Binary) As I2CDecode.Edge
+    Private Function GetEdge(ByVal newValue As Binary, ByVal oldValue As Binary) As I2CDecode.Edge
         If (newValue = oldValue) Then
             Return Edge.None
         End If
@@ -517,42 +511,42 @@ Public Class I2CDecode
     ''' by straight sides. Angles follow GDI+, measured clockwise from the positive x-axis. For
     ''' x=100, width=60 and diameter 10, the top line runs from 105 to 155.
     ''' </summary>
-    Private Sub DrawPlaceMarker(ByVal objGraphics As Graphics, ByVal m_intxAxis As Integer, ByVal m_intyAxis As Integer, ByVal m_intWidth As Integer, ByVal m_intHeight As Integer, ByVal m_diameter As Integer, _
-                                ByVal m_Pen As Pen)
+    Private Sub DrawPlaceMarker(ByVal objGraphics As Graphics, ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal diameter As Integer, _
+                                ByVal markerPen As Pen)
 
-        Dim bounds As New RectangleF(m_intxAxis, m_intyAxis, m_intWidth, m_intHeight)
+        Dim bounds As New RectangleF(x, y, width, height)
         ' Rectangle bounds of the arc
-        Dim rect As New RectangleF(bounds.Location, New SizeF(m_diameter, m_diameter))
+        Dim rect As New RectangleF(bounds.Location, New SizeF(diameter, diameter))
 
         ' top left corner
-        objGraphics.DrawArc(m_Pen, rect, 180, 90)
+        objGraphics.DrawArc(markerPen, rect, 180, 90)
 
         ' top
-        objGraphics.DrawLine(m_Pen, m_intxAxis + CInt(m_diameter / 2), m_intyAxis, m_intxAxis + m_intWidth - CInt(m_diameter / 2), m_intyAxis)
+        objGraphics.DrawLine(markerPen, x + CInt(diameter / 2), y, x + width - CInt(diameter / 2), y)
 
         ' top right corner
-        rect.X = bounds.Right - m_diameter
+        rect.X = bounds.Right - diameter
         ' rect keeps the changed X, so each corner reuses the previous corner's position and moves
         ' only one coordinate.
-        objGraphics.DrawArc(m_Pen, rect, 270, 90)
+        objGraphics.DrawArc(markerPen, rect, 270, 90)
 
         ' right
-        objGraphics.DrawLine(m_Pen, m_intxAxis + m_intWidth, m_intyAxis + CInt(m_diameter / 2), m_intxAxis + m_intWidth, m_intyAxis + m_intHeight - CInt(m_diameter / 2))
+        objGraphics.DrawLine(markerPen, x + width, y + CInt(diameter / 2), x + width, y + height - CInt(diameter / 2))
 
         ' bottom right corner
-        rect.Y = bounds.Bottom - m_diameter
+        rect.Y = bounds.Bottom - diameter
 
-        objGraphics.DrawArc(m_Pen, rect, 0, 90)
+        objGraphics.DrawArc(markerPen, rect, 0, 90)
 
         ' bottom
-        objGraphics.DrawLine(m_Pen, m_intxAxis + CInt(m_diameter / 2), m_intyAxis + m_intHeight, m_intxAxis + m_intWidth - CInt(m_diameter / 2), m_intyAxis + m_intHeight)
+        objGraphics.DrawLine(markerPen, x + CInt(diameter / 2), y + height, x + width - CInt(diameter / 2), y + height)
 
         ' bottom left corner
         rect.X = bounds.Left
-        objGraphics.DrawArc(m_Pen, rect, 90, 90)
+        objGraphics.DrawArc(markerPen, rect, 90, 90)
 
         ' left
-        objGraphics.DrawLine(m_Pen, m_intxAxis, m_intyAxis + CInt(m_diameter / 2), m_intxAxis, m_intyAxis + m_intHeight - CInt(m_diameter / 2))
+        objGraphics.DrawLine(markerPen, x, y + CInt(diameter / 2), x, y + height - CInt(diameter / 2))
 
     End Sub
 #End Region
