@@ -189,9 +189,8 @@ Public Class I2CDecode
                     MarkerHeight = 20
                     ' The corner diameter is half the height, so 10 for a 20-pixel marker.
                     cornerDiameter = MarkerHeight / 2
-                    ' This is the frame's left edge in view pixels. markerWidth equals frameWidth
-                    ' here, so the result is about the start pixel.
-                    markerLeft = CInt(frameLeft + (frameWidth / 2) - (markerWidth / 2)) - CInt(xOffset * Scale)
+                    ' The frame's left edge in view pixels.
+                    markerLeft = frameLeft - CInt(xOffset * Scale)
 
 
                     'Se passar do limite a esquerda

@@ -256,24 +256,22 @@ Public Class SerialDecode
 
     Public Sub RenderMarkers(ByVal dcs As Graphics, ByVal xOffset As Integer, ByVal Scale As Double, ByVal yOffset As Integer)
 
-        Dim nFrames As Integer
+        Dim frameIndex As Integer
 
         Dim sdFrame As SerialFrame
         Dim x As Integer
         Dim w As Integer
-        Dim wd As Integer
-        Dim dia As Integer
-        Dim halfDia As Integer
+        Dim markerHeight As Integer
+        Dim cornerDiameter As Integer
         Dim tx As Integer
-        Dim ty As Integer
         Dim pen As Pen
         Dim txt As FormattedText
 
         ' A frame is skipped when it starts left of the view, its right edge lies beyond 800 px
         ' from the view's left, or it is under 50 px wide.
-        For nFrames = 0 To frameList.Count - 1
+        For frameIndex = 0 To frameList.Count - 1
 
-            sdFrame = frameList.Item(nFrames)
+            sdFrame = frameList.Item(frameIndex)
 
             x = (sdFrame.displayStartingSample * Scale)
             If x < xOffset * Scale Then
@@ -290,14 +288,12 @@ Public Class SerialDecode
                 Continue For
             End If
 
-            wd = Convert.ToInt32(Math.Truncate(w))
             ' The marker is 20 px high with corners rounded on a 10 px circle; the label is
             ' centred on the frame both ways.
-            dia = 20
-            halfDia = dia / 2
+            markerHeight = 20
+            cornerDiameter = markerHeight / 2
 
-            ty = yOffset
-            tx = CInt(x + ((w / 2)) - (wd / 2)) - CInt(xOffset * Scale)
+            tx = x - CInt(xOffset * Scale)
 
             If tx < 0 Then
                 Continue For
@@ -306,9 +302,9 @@ Public Class SerialDecode
             tx = Convert.ToInt32(Math.Truncate(tx)) + 0.5
 
             pen = Pens.FloralWhite
-            DrawPlaceMarker(dcs, tx, ty, wd, dia, halfDia, pen)
+            DrawPlaceMarker(dcs, tx, yOffset, w, markerHeight, cornerDiameter, pen)
             txt = GetFormattedText(dcs, sdFrame.serialData, sdFrame.parityError, sdFrame.framingError, w)
-            dcs.DrawString(txt.Text, txt.Font, txt.Brush, New Point(CInt((x + (w / 2)) - (txt.Size.Width / 2)) - CInt(xOffset * Scale), CInt(ty + (dia / 2) - (txt.Size.Height / 2))))
+            dcs.DrawString(txt.Text, txt.Font, txt.Brush, New Point(CInt((x + (w / 2)) - (txt.Size.Width / 2)) - CInt(xOffset * Scale), CInt(yOffset + (markerHeight / 2) - (txt.Size.Height / 2))))
 
         Next
 
@@ -338,7 +334,7 @@ Public Class SerialDecode
         ' These locals hide the simulator fields of the same names, so decoding never disturbs
         ' simulation state.
         Dim mserialState As SerialState = SerialState.Initial
-        Dim num_data_bits As Integer
+        Dim num_samples As Integer
         Dim serial As Integer
         Dim serial_data As Integer
         Dim num_bits_retrieved As Integer
@@ -354,7 +350,7 @@ Public Class SerialDecode
         Dim parity_error As Boolean
         Dim framing_error As Boolean
 
-        num_data_bits = DataStream.Count
+        num_samples = DataStream.Count
 
         serial_data = 0
         this_frame_ending_sample = 0
@@ -376,7 +372,7 @@ Public Class SerialDecode
         ' past each target is taken off the next wait so rounding does not accumulate. At 1 MHz
         ' and 9600 baud the first read is 157 samples after the edge (157 us >= 156.25 us), and
         ' the next wait is 104.17 - 0.75 = 103.42 us.
-        For i = 0 To num_data_bits - 1 Step 1
+        For i = 0 To num_samples - 1
 
             serial = DataStream(i)
 
@@ -489,8 +485,7 @@ Public Class SerialDecode
                         this_frame_ending_sample = i
                         ' ToArray copies the list, so clearing data_valid_samples below leaves the
                         ' frame's array intact.
-                        Dim FrameCreated As SerialFrame = New SerialFrame(this_frame_starting_sample, this_frame_ending_sample, serial_data, data_valid_samples.ToArray(), parity_sample, parity_error, framing_error)
-                        frameList.Add(FrameCreated)
+                        frameList.Add(New SerialFrame(this_frame_starting_sample, this_frame_ending_sample, serial_data, data_valid_samples.ToArray(), parity_sample, parity_error, framing_error))
                         serial_data = 0
                         data_valid_samples.Clear()
                         parity_error = False
@@ -536,7 +531,7 @@ Public Class SerialDecode
         Dim is_currently_in_idle_state As Boolean
         Dim num_samples_in_current_state As Integer
 
-        For i = 0 To num_samples - 1 Step 1
+        For i = 0 To num_samples - 1
             If IsSerialInIdleState(DataStream(i)) Then
                 Exit For
             End If
@@ -548,7 +543,7 @@ Public Class SerialDecode
         If i < num_samples Then is_currently_in_idle_state = IsSerialInIdleState(DataStream(i))
         num_samples_in_current_state = 0
 
-        For i = i To num_samples - 1 Step 1
+        For i = i To num_samples - 1
             Dim switch_currently_in_idle_state As Boolean = IsSerialInIdleState(DataStream(i))
 
             If (switch_currently_in_idle_state = False) Then
@@ -616,42 +611,40 @@ Public Class SerialDecode
         End If
 
 
-        Dim fTxtS As FormattedText
-        fTxtS = New FormattedText(dc, NumValue, System.Globalization.CultureInfo.InvariantCulture, System.Windows.Forms.FlowDirection.LeftToRight, oFont, Brushes.Aquamarine)
-        Return fTxtS
+        Return New FormattedText(dc, NumValue, System.Globalization.CultureInfo.InvariantCulture, System.Windows.Forms.FlowDirection.LeftToRight, oFont, Brushes.Aquamarine)
 
     End Function
 
     ''' <summary>
-    ''' Draws a rounded rectangle as four quarter arcs and four sides; m_diameter is the corner
-    ''' circle, m_intHeight the total height.
+    ''' Draws a rounded rectangle as four quarter arcs and four sides; diameter is the corner
+    ''' circle, height the total height.
     ''' </summary>
-    Private Sub DrawPlaceMarker(ByVal objGraphics As Graphics, ByVal m_intxAxis As Integer, ByVal m_intyAxis As Integer, _
-                        ByVal m_intWidth As Integer, ByVal m_intHeight As Integer, ByVal m_diameter As Integer, ByVal m_Pen As Pen)
+    Private Sub DrawPlaceMarker(ByVal objGraphics As Graphics, ByVal x As Integer, ByVal y As Integer, _
+                        ByVal width As Integer, ByVal height As Integer, ByVal diameter As Integer, ByVal markerPen As Pen)
 
-        Dim m_objRectangle As New RectangleF(m_intxAxis, m_intyAxis, m_intWidth, m_intHeight)
-        Dim m_objRectangle2 As RectangleF
-        Dim cornerPoint As PointF = m_objRectangle.Location
-        Dim m_objsizef As New SizeF(m_diameter, m_diameter)
+        Dim bounds As New RectangleF(x, y, width, height)
+        Dim rect As RectangleF
+        Dim cornerPoint As PointF = bounds.Location
+        Dim cornerSize As New SizeF(diameter, diameter)
 
-        m_objRectangle2 = New RectangleF(cornerPoint, m_objsizef)
+        rect = New RectangleF(cornerPoint, cornerSize)
 
-        objGraphics.DrawArc(m_Pen, m_objRectangle2, 180, 90)
-        objGraphics.DrawLine(m_Pen, m_intxAxis + CInt(m_diameter / 2), m_intyAxis, m_intxAxis + m_intWidth - CInt(m_diameter / 2), m_intyAxis)
+        objGraphics.DrawArc(markerPen, rect, 180, 90)
+        objGraphics.DrawLine(markerPen, x + CInt(diameter / 2), y, x + width - CInt(diameter / 2), y)
 
         ' The corner box moves right, then down, then left, each move building on the last, so
         ' this order matters.
-        m_objRectangle2.X = m_objRectangle.Right - m_diameter
-        objGraphics.DrawArc(m_Pen, m_objRectangle2, 270, 90)
-        objGraphics.DrawLine(m_Pen, m_intxAxis + m_intWidth, m_intyAxis + CInt(m_diameter / 2), m_intxAxis + m_intWidth, m_intyAxis + m_intHeight - CInt(m_diameter / 2))
+        rect.X = bounds.Right - diameter
+        objGraphics.DrawArc(markerPen, rect, 270, 90)
+        objGraphics.DrawLine(markerPen, x + width, y + CInt(diameter / 2), x + width, y + height - CInt(diameter / 2))
 
-        m_objRectangle2.Y = m_objRectangle.Bottom - m_diameter
-        objGraphics.DrawArc(m_Pen, m_objRectangle2, 0, 90)
-        objGraphics.DrawLine(m_Pen, m_intxAxis + CInt(m_diameter / 2), m_intyAxis + m_intHeight, m_intxAxis + m_intWidth - CInt(m_diameter / 2), m_intyAxis + m_intHeight)
+        rect.Y = bounds.Bottom - diameter
+        objGraphics.DrawArc(markerPen, rect, 0, 90)
+        objGraphics.DrawLine(markerPen, x + CInt(diameter / 2), y + height, x + width - CInt(diameter / 2), y + height)
 
-        m_objRectangle2.X = m_objRectangle.Left
-        objGraphics.DrawArc(m_Pen, m_objRectangle2, 90, 90)
-        objGraphics.DrawLine(m_Pen, m_intxAxis, m_intyAxis + CInt(m_diameter / 2), m_intxAxis, m_intyAxis + m_intHeight - CInt(m_diameter / 2))
+        rect.X = bounds.Left
+        objGraphics.DrawArc(markerPen, rect, 90, 90)
+        objGraphics.DrawLine(markerPen, x, y + CInt(diameter / 2), x, y + height - CInt(diameter / 2))
     End Sub
 
     Private Sub GenerateSimulatedData(ByRef existingData As Byte)
