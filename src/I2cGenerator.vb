@@ -54,7 +54,7 @@ Public Class I2cGenerator
         [Stop] = 2
     End Enum
 
-    Private Function Address(ByVal _address As Integer, ByVal direction As I2cDirection, ByVal acknowlage As I2cAcknowledge) As Boolean
+    Private Function Address(ByVal _address As Integer, ByVal direction As I2cDirection, ByVal acknowledge As I2cAcknowledge) As Boolean
         If Me.bitNumber < 7 Then
             ' Seven address bits go out most significant first, index 6 down to 0. With &H21 the
             ' sequence is 0,1,0,0,0,0,1.
@@ -73,14 +73,14 @@ Public Class I2cGenerator
                 Me.bitNumber += 1
             End If
         ElseIf (Me.bitNumber = 8) Then
-            Dim binary2 As Binary
+            Dim level As Binary
             ' Acknowledge is SDA low; a high level signals no acknowledge.
-            If (acknowlage = I2cAcknowledge.NoAck) Then
-                binary2 = Binary.High
+            If (acknowledge = I2cAcknowledge.NoAck) Then
+                level = Binary.High
             Else
-                binary2 = Binary.Low
+                level = Binary.Low
             End If
-            If (Me.Bit(binary2)) Then
+            If (Me.Bit(level)) Then
                 Me.bitNumber = 0
                 Return True
             End If
@@ -120,14 +120,14 @@ Public Class I2cGenerator
         Return Me.Bit(level)
     End Function
 
-    Private Function Data(ByVal intdata As Integer, ByVal acknowlage As I2cAcknowledge) As Boolean
+    Private Function Data(ByVal intdata As Integer, ByVal acknowledge As I2cAcknowledge) As Boolean
         If (Me.bitNumber < 8) Then
             If (Me.Bit(7 - Me.bitNumber, intdata)) Then
                 Me.bitNumber += 1
             End If
         ElseIf (Me.bitNumber = 8) Then
             Dim level As Binary
-            If (acknowlage = I2cAcknowledge.NoAck) Then
+            If (acknowledge = I2cAcknowledge.NoAck) Then
                 level = Binary.High
             Else
                 level = Binary.Low
@@ -150,17 +150,14 @@ Public Class I2cGenerator
                 If (Me.Idle(Me.idleTimeS)) Then
                     Me.state = I2cState.Start
                 End If
-                Exit Select
             Case I2cState.Start
                 If (Me.Start()) Then
                     Me.state = I2cState.Address
                 End If
-                Exit Select
             Case I2cState.Stop
                 If (Me.Stop) Then
                     Me.state = I2cState.Idle
                 End If
-                Exit Select
             Case I2cState.Address
                 ' The address is always acknowledged, and the direction flips after every address,
                 ' so frames alternate read and write. UpdateSimulationData does not reset
@@ -173,7 +170,6 @@ Public Class I2cGenerator
                         Me.direction = I2cDirection.Read
                     End If
                 End If
-                Exit Select
             Case I2cState.Data
                 ' One data byte per frame; the index advances only once the byte and its
                 ' acknowledge are complete. With no text the frame carries no data byte.
@@ -181,23 +177,21 @@ Public Class I2cGenerator
                     Me.state = I2cState.Stop
                     Me.i2cDataIndex = Me.i2cDataIndex + 1
                 End If
-                Exit Select
             Case I2cState.BetweenDataIdle
-                If Me.Idle((Me.betweenByteTimeS)) Then
+                If Me.Idle(Me.betweenByteTimeS) Then
                     Me.state = I2cState.Data
                 End If
-                Exit Select
         End Select
         ' With the default settings, sda on bit 0 and scl on bit 1, both lines high give 3.
-        Dim num2 As Integer = 0
+        Dim lineBits As Integer = 0
 
         If (Me.sda = Binary.High) Then
-            num2 = num2 Or Me.sdaMask
+            lineBits = lineBits Or Me.sdaMask
         End If
         If (Me.scl = Binary.High) Then
-            num2 = num2 Or Me.sclMask
+            lineBits = lineBits Or Me.sclMask
         End If
-        Return CByte(num2)
+        Return CByte(lineBits)
     End Function
 
     ''' <summary>
@@ -298,11 +292,11 @@ Public Class I2cGenerator
     ''' </summary>
     Public Sub SetupSimulatedData(ByVal Time As Double, ByVal SampleData As String)
         Dim TotalSamples As Integer
-        Dim positcks As Integer
+        Dim sampleNumber As Integer
         UpdateSimulationData(SampleData)
         DataStream = New List(Of Byte)
         TotalSamples = CInt(SampleRateHz * Time)
-        For positcks = 1 To TotalSamples
+        For sampleNumber = 1 To TotalSamples
             DataStream.Add(GenerateI2c())
         Next
     End Sub
@@ -326,10 +320,10 @@ Public Class I2cGenerator
         ' The bus rests with both lines high before the first start.
         sda = Binary.High
         scl = Binary.High
-        Dim propUTF8 As New System.Text.UTF8Encoding()
+        Dim utf8 As New System.Text.UTF8Encoding()
         ' UTF-8 turns a character outside ASCII into several bytes, and each is sent in its own
         ' frame.
-        i2cData = propUTF8.GetBytes(strData)
+        i2cData = utf8.GetBytes(strData)
         i2cDataIndex = 0
     End Sub
 
