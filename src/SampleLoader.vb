@@ -241,41 +241,40 @@ Public Class SampleLoader
     Public Function LoadXMLFile(ByVal strFilename As String) As CapturedData
         Dim xmldoc As New XmlDocument
         Dim returndata As New CapturedData
-        Dim tmp As DataPoint = Nothing
+        Dim samplePoint As DataPoint = Nothing
 
         Try
             xmldoc.Load(strFilename)
 
             Dim pointNodes As XmlNodeList
-            Dim datanode As XmlNodeList
+            Dim profileNodes As XmlNodeList
             ' GetElementsByTagName matches at any depth, so Point elements anywhere in the file
             ' are read in document order. Only the first Profile element is used.
             pointNodes = xmldoc.GetElementsByTagName("Point")
-            datanode = xmldoc.GetElementsByTagName("Profile")
-            tmp = Nothing
+            profileNodes = xmldoc.GetElementsByTagName("Profile")
             With returndata
                 .Traces = New List(Of Points)
                 .ProfileInfo = New Profile
-                .ProfileInfo.triggerMode = New DSOValueConverters.FormatDSOtriggerMode(datanode(0).Item("triggerMode").InnerText)
-                .ProfileInfo.triggerKind = New DSOValueConverters.FormatDSOtriggerKind(datanode(0).Item("triggerKind").InnerText)
-                .ProfileInfo.triggerLevel = New DSOValueConverters.FormatDSOVoltage(datanode(0).Item("triggerLevel").InnerText)
-                .ProfileInfo.triggerSensitivity = New DSOValueConverters.FormatDSOVoltage(datanode(0).Item("triggerSensitivity").InnerText)
+                .ProfileInfo.triggerMode = New DSOValueConverters.FormatDSOtriggerMode(profileNodes(0).Item("triggerMode").InnerText)
+                .ProfileInfo.triggerKind = New DSOValueConverters.FormatDSOtriggerKind(profileNodes(0).Item("triggerKind").InnerText)
+                .ProfileInfo.triggerLevel = New DSOValueConverters.FormatDSOVoltage(profileNodes(0).Item("triggerLevel").InnerText)
+                .ProfileInfo.triggerSensitivity = New DSOValueConverters.FormatDSOVoltage(profileNodes(0).Item("triggerSensitivity").InnerText)
 
-                .ProfileInfo.attenuation = New DSOValueConverters.FormatDSOAttenuation(datanode(0).Item("attenuation").InnerText)
+                .ProfileInfo.attenuation = New DSOValueConverters.FormatDSOAttenuation(profileNodes(0).Item("attenuation").InnerText)
                 ' The raw attenuation text is kept beside the converted value.
-                .ProfileInfo.AttenuationString = datanode(0).Item("attenuation").InnerText
-                .ProfileInfo.voltageDiv = New DSOValueConverters.FormatDSOVoltage(datanode(0).Item("voltageDiv").InnerText)
-                .ProfileInfo.timeDiv = New DSOValueConverters.FormatDSOTime(datanode(0).Item("timeDiv").InnerText)
+                .ProfileInfo.AttenuationString = profileNodes(0).Item("attenuation").InnerText
+                .ProfileInfo.voltageDiv = New DSOValueConverters.FormatDSOVoltage(profileNodes(0).Item("voltageDiv").InnerText)
+                .ProfileInfo.timeDiv = New DSOValueConverters.FormatDSOTime(profileNodes(0).Item("timeDiv").InnerText)
                 ' sampleDiv is the only optional setting, and it stays Nothing when absent. Every
                 ' other element read here must exist.
-                If Not datanode(0).Item("sampleDiv") Is Nothing Then .ProfileInfo.sampleDiv = New DSOValueConverters.FormatDSOTime(datanode(0).Item("sampleDiv").InnerText)
-                .ProfileInfo.firmware = datanode(0).Item("firmware").InnerText
-                .ProfileInfo.fileNumber = datanode(0).Item("fileNumber").InnerText
+                If Not profileNodes(0).Item("sampleDiv") Is Nothing Then .ProfileInfo.sampleDiv = New DSOValueConverters.FormatDSOTime(profileNodes(0).Item("sampleDiv").InnerText)
+                .ProfileInfo.firmware = profileNodes(0).Item("firmware").InnerText
+                .ProfileInfo.fileNumber = profileNodes(0).Item("fileNumber").InnerText
                 ' CInt and CDbl convert text using the current culture, so the decimal separator
                 ' in the file must match it.
-                .ProfileInfo.triggerIndex = CInt(datanode(0).Item("triggerIndex").InnerText)
-                .ProfileInfo.sampleCount = CInt(datanode(0).Item("sampleCount").InnerText)
-                .ProfileInfo.timeRange = CDbl(datanode(0).Item("timeRange").InnerText)
+                .ProfileInfo.triggerIndex = CInt(profileNodes(0).Item("triggerIndex").InnerText)
+                .ProfileInfo.sampleCount = CInt(profileNodes(0).Item("sampleCount").InnerText)
+                .ProfileInfo.timeRange = CDbl(profileNodes(0).Item("timeRange").InnerText)
                 ' This value is derived, not read: sampleCount divided by timeRange, so 1024
                 ' samples over 0.001 s give 1,024,000 Hz. A zero timeRange gives an infinite
                 ' quotient rather than an exception from the division itself.
@@ -289,22 +288,22 @@ Public Class SampleLoader
                 .MaxValue = Double.MinValue
                 Dim newPoints As New Points
                 newPoints.Value = New List(Of DataPoint)
-                Dim positcks As Integer = 0
-                For Each xmlnn As XmlNode In pointNodes
+                Dim pointIndex As Integer = 0
+                For Each pointNode As XmlNode In pointNodes
                     ' Clears the previous point's fields. DataPoint is a structure, so each Add
                     ' stores its own copy.
-                    tmp = Nothing
+                    samplePoint = Nothing
                     ' Seq comes from the first child and Val from the last. Child names are not
                     ' checked, so their order in the file matters.
-                    tmp.Seq = CInt(xmlnn.FirstChild.InnerText)
+                    samplePoint.Seq = CInt(pointNode.FirstChild.InnerText)
 
-                    tmp.Val = CDbl(xmlnn.LastChild.InnerText)
+                    samplePoint.Val = CDbl(pointNode.LastChild.InnerText)
                     ' Strict comparisons keep the first index when several points share the
                     ' extreme value.
-                    If tmp.Val < .MinValue Then .MinValue = tmp.Val : .MinIndex = positcks
-                    If tmp.Val > .MaxValue Then .MaxValue = tmp.Val : .MaxIndex = positcks
-                    newPoints.Value.Add(tmp)
-                    positcks += 1
+                    If samplePoint.Val < .MinValue Then .MinValue = samplePoint.Val : .MinIndex = pointIndex
+                    If samplePoint.Val > .MaxValue Then .MaxValue = samplePoint.Val : .MaxIndex = pointIndex
+                    newPoints.Value.Add(samplePoint)
+                    pointIndex += 1
                 Next
                 .Traces.Add(newPoints)
                 .ValidData = True
