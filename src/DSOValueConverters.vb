@@ -29,7 +29,6 @@ Public Class DSOValueConverters
 
         Private Shared ReadOnly magToPrefix As New Dictionary(Of Integer, Char)() From {{9, "G"c}, {6, "M"c}, {3, "k"c}, {-3, "m"c}, {-6, "u"c}, {-9, "n"c}, {-12, "p"c}, {1, "x"c}}
         Private Shared ReadOnly prefixToMag As New Dictionary(Of Char, Integer)()
-        Private Shared parser As Regex
 
         ''' <summary>
         ''' Builds the reverse lookup from prefix letter to exponent; keys and values of magToPrefix
@@ -93,14 +92,13 @@ Public Class DSOValueConverters
 
             End Get
             Set(value As String)
-                Dim chrs As String = value
                 Dim exp As String = String.Empty
                 Dim digits As String = String.Empty
                 Dim oth As String = String.Empty
                 ' Each digit or '.' goes to the number and each '+' or '-' to its sign, wherever
                 ' they occur; every other character is taken as prefix plus unit.
-                For i As Integer = 0 To chrs.Length - 1
-                    Dim c = chrs.Substring(i, 1)
+                For i As Integer = 0 To value.Length - 1
+                    Dim c = value.Substring(i, 1)
                     If IsNumeric(c) OrElse c = "." Then
                         digits &= c
                     ElseIf "+-".Contains(c) Then

@@ -28,7 +28,7 @@ Public Class RenderEngine
         Dim StepY As Double = 0
 
         'determine the min and max y values
-        Dim StepFFTx As Double = CDbl(SampleFrequency \ 2) / FFTResults.Length
+        Dim StepFFTx As Double = (SampleFrequency \ 2) / FFTResults.Length
         For i As Integer = 0 To FFTResults.Length - 1
             y = FFTResults(i)
             If ymin > y Then
@@ -95,7 +95,7 @@ Public Class RenderEngine
         ' The bitmap now belongs to the picture box; the one it replaces and the drawing objects
         ' are released here.
         Dim oldImage As Image = pictureBox.Image
-        pictureBox.Image = CType(myBitmap, Image)
+        pictureBox.Image = myBitmap
         If oldImage IsNot Nothing Then oldImage.Dispose()
         g.Dispose()
         myBrush.Dispose()
@@ -138,7 +138,7 @@ Public Class RenderEngine
         Next
 
         Dim oldImage As Image = pictureBox.Image
-        pictureBox.Image = CType(myBitmap, Image)
+        pictureBox.Image = myBitmap
         If oldImage IsNot Nothing Then oldImage.Dispose()
         g.Dispose()
         myPen.Dispose()
